@@ -105,7 +105,7 @@ Public Class frmMain
     End Sub
     Private Sub ChiburSql()
         Try
-            strConn = "server=db.example;Port=3306; User ID=YOUR_DB_USER; password=YOUR_DB_PASSWORD; database=YOUR_DATABASE;charset = utf8;Connect Timeout=120" 'charset needed for unicode
+            strConn = Configuration.ConfigurationManager.ConnectionStrings("EbayZon").ConnectionString 'charset needed for unicode
             conS = New MySqlConnection(strConn)
 
         Catch ex As Exception

@@ -1,6 +1,18 @@
 ''' <summary>The program's jobs, through frmMain as its start shows it, with the stand-ins of stubs/.</summary>
 Public Class FormTests
 
+    ''' <summary>Runs one statement on the program's database; returns the first column of its first row.</summary>
+    Private Shared Function Sql(text As String, ParamArray values As Object()) As Object
+        Using connection As New MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("EbayZon").ConnectionString),
+              command As New MySqlCommand(text, connection)
+            For i = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@" & i, values(i))
+            Next
+            connection.Open()
+            Return command.ExecuteScalar()
+        End Using
+    End Function
+
     <Fact>
     Public Sub StartShowsBothStores()
         Using form As New frmMain
@@ -26,5 +38,44 @@ Public Class FormTests
                 Assert.Equal(term, form.txtSearch.SelectedText)
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartIsLoggedWithDateTimeAndVersionText()
+        Dim rows = Sql("SELECT COUNT(*) FROM tblEbayZonEng")
+        Dim before = Format(Now, "HH:mm")
+        Using form As New frmMain
+            form.Show()
+            Assert.Equal(rows + 1, Sql("SELECT COUNT(*) FROM tblEbayZonEng"))
+            Dim id = Sql("SELECT MAX(Id) FROM tblEbayZonEng")
+            Assert.Equal(Today, Sql("SELECT Mdate FROM tblEbayZonEng WHERE Id = @0", id))
+            Assert.Contains(Sql("SELECT Mtime FROM tblEbayZonEng WHERE Id = @0", id), {before, Format(Now, "HH:mm")})
+            Assert.Equal(form.btnShidrug.Text, Sql("SELECT Girsa FROM tblEbayZonEng WHERE Id = @0", id))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsTheFirstRecommendedPage()
+        Dim url = Sql("SELECT Url FROM tblMumlatzEng LIMIT 1")
+        Using form As New frmMain
+            form.Show()
+            Assert.True(form.wbrInternet.Visible)
+            Assert.Equal(New Uri(url), form.wbrInternet.Url)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartWithNoRecommendedPageShowsTheBlog()
+        Sql("RENAME TABLE tblMumlatzEng TO tblMumlatzEngKept")
+        Try
+            Sql("CREATE TABLE tblMumlatzEng LIKE tblMumlatzEngKept")
+            Using form As New frmMain
+                form.Show()
+                Assert.Equal(New Uri("http://blog.example"), form.wbrInternet.Url)
+            End Using
+        Finally
+            Sql("DROP TABLE IF EXISTS tblMumlatzEng")
+            Sql("RENAME TABLE tblMumlatzEngKept TO tblMumlatzEng")
+        End Try
     End Sub
 End Class
