@@ -119,7 +119,7 @@ Public Class frmMain
         Dim myObject As System.IO.StreamReader
         Dim htmlContent, KupototEng As String
 
-        Dim myRequest As Net.HttpWebRequest = Net.HttpWebRequest.Create("https://updates.example/EbayZon/Hafala/SqlUpdateEng.txt")
+        Dim myRequest As Net.HttpWebRequest = Net.HttpWebRequest.Create(Configuration.ConfigurationManager.AppSettings("UpdateUrl"))
         Dim myResponse As System.Net.HttpWebResponse = CType(myRequest.GetResponse, System.Net.HttpWebResponse)
         myObject = New System.IO.StreamReader(myResponse.GetResponseStream)
         htmlContent = myObject.ReadToEnd()

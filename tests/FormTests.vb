@@ -1,6 +1,9 @@
 ''' <summary>The program's jobs, through frmMain as its start shows it, with the stand-ins of stubs/.</summary>
 Public Class FormTests
 
+    ' Application.ProductVersion as frmMain reads it: with no entry assembly, it is the calling assembly's.
+    Private Shared ReadOnly ProgramVersion As String = FileVersionInfo.GetVersionInfo(GetType(frmMain).Assembly.Location).ProductVersion
+
     ''' <summary>Runs one statement on the program's database; returns the first column of its first row.</summary>
     Private Shared Function Sql(text As String, ParamArray values As Object()) As Object
         Using connection As New MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("EbayZon").ConnectionString),
@@ -76,6 +79,32 @@ Public Class FormTests
         Finally
             Sql("DROP TABLE IF EXISTS tblMumlatzEng")
             Sql("RENAME TABLE tblMumlatzEngKept TO tblMumlatzEng")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewerVersionOnTheUpdateSiteIsOffered()
+        Using form As New frmMain
+            form.Show()
+            Assert.True(form.btnShidrug.Enabled)
+            Assert.Equal("For New Version - Click Here", form.btnShidrug.Text)
+            Assert.Equal(ProgramVersion, form.lblCurrentVersion.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RunningVersionOnTheUpdateSiteIsShownDisabled()
+        Dim file = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/SqlUpdateEng.txt")
+        Dim shipped = IO.File.ReadAllText(file)
+        IO.File.WriteAllText(file, ProgramVersion)
+        Try
+            Using form As New frmMain
+                form.Show()
+                Assert.False(form.btnShidrug.Enabled)
+                Assert.Equal(ProgramVersion, form.btnShidrug.Text)
+            End Using
+        Finally
+            IO.File.WriteAllText(file, shipped)
         End Try
     End Sub
 End Class

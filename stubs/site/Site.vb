@@ -1,7 +1,8 @@
 ' Web-site stand-in for amazon.com, ebay.com and blog.example, servers that can't be reached here. The
 ' start script points http_proxy at it, so the browser engine's requests arrive in proxy form and the
 ' requested URL's host names the site. Each store has a search form with the ids the program fills and
-' clicks, and a results page listing those of its items whose names hold the term. Logs one line a request.
+' clicks, and a results page listing those of its items whose names hold the term. The update file's
+' address answers with the text of the file named by the second argument. Logs one line a request.
 Imports System.Net
 
 Module Site
@@ -14,7 +15,10 @@ Module Site
             "<input type=""text"" id=""twotabsearchtextbox"" name=""field-keywords""/><input type=""submit"" value=""Go""/>",
             "LED floor lamp", "Wireless mouse", "Coffee grinder", "Camera tripod"}}}
 
+    Dim UpdateFile As String
+
     Sub Main(args As String())
+        UpdateFile = args(1)
         Dim listener As New HttpListener
         listener.Prefixes.Add("http://+:" & args(0) & "/")
         listener.Start()
@@ -32,6 +36,7 @@ Module Site
 
     Function Page(url As Uri) As String
         Dim store As String() = Nothing
+        If url.AbsolutePath = "/EbayZon/Hafala/SqlUpdateEng.txt" Then Return IO.File.ReadAllText(UpdateFile)
         If url.Host = "blog.example" Then Return Html("blog.example", "<p>" & Escape(url.AbsolutePath) & "</p>")
         If Not Stores.TryGetValue(url.Host, store) Then Return Nothing
         Dim form = "<form action=""" & store(0) & """>" & store(2) & "</form>"
