@@ -123,6 +123,8 @@ Public Class frmMain
         Dim myResponse As System.Net.HttpWebResponse = CType(myRequest.GetResponse, System.Net.HttpWebResponse)
         myObject = New System.IO.StreamReader(myResponse.GetResponseStream)
         htmlContent = myObject.ReadToEnd()
+        myObject.Close()
+        myResponse.Close()
 
         KupototEng = Application.ProductVersion
         lblCurrentVersion.Text = KupototEng
@@ -149,10 +151,10 @@ Public Class frmMain
 
     Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGo.Click
         ' These IDs and the "Go" value must match the live sites' markup.
-        wbrEbay.Document.GetElementById("gh-ac").SetAttribute("value", txtSearch.Text)
-        wbrAmazon.Document.GetElementById("twotabsearchtextbox").SetAttribute("value", txtSearch.Text)
+        wbrEbay.Document.GetElementById("gh-ac")?.SetAttribute("value", txtSearch.Text)
+        wbrAmazon.Document.GetElementById("twotabsearchtextbox")?.SetAttribute("value", txtSearch.Text)
 
-        wbrEbay.Document.GetElementById("gh-btn").InvokeMember("click")
+        wbrEbay.Document.GetElementById("gh-btn")?.InvokeMember("click")
         Dim coll As HtmlElementCollection = wbrAmazon.Document.GetElementsByTagName("Input")
         For Each elem As HtmlElement In coll
             If (elem.GetAttribute("value").Equals("Go")) Then

@@ -40,6 +40,11 @@ Public Class FormTests
                 Assert.Equal("http://amazon.com/s?field-keywords=" & term, form.wbrAmazon.Url.ToString())
                 Assert.Equal(term, form.txtSearch.SelectedText)
             Next
+            ' A store pane on a page without its search box is passed over.
+            form.wbrEbay.Navigate("http://blog.example/")
+            form.txtSearch.Text = "mouse"
+            form.btnGo.PerformClick()
+            Assert.Equal("http://amazon.com/s?field-keywords=mouse", form.wbrAmazon.Url.ToString())
         End Using
     End Sub
 
