@@ -117,7 +117,7 @@ Public Class frmMain
         ' version and the button stays disabled.
         On Error Resume Next
         Dim myObject As System.IO.StreamReader
-        Dim htmlContent, KupototEng As String
+        Dim htmlContent As String
 
         Dim myRequest As Net.HttpWebRequest = Net.HttpWebRequest.Create(Configuration.ConfigurationManager.AppSettings("UpdateUrl"))
         Dim myResponse As System.Net.HttpWebResponse = CType(myRequest.GetResponse, System.Net.HttpWebResponse)
@@ -126,8 +126,7 @@ Public Class frmMain
         myObject.Close()
         myResponse.Close()
 
-        KupototEng = Application.ProductVersion
-        lblCurrentVersion.Text = KupototEng
+        lblCurrentVersion.Text = Application.ProductVersion
         btnShidrug.Text = htmlContent
         If btnShidrug.Text = "" Then btnShidrug.Text = lblCurrentVersion.Text
 
