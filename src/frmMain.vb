@@ -113,21 +113,21 @@ Public Class frmMain
     End Sub
 
     Private Sub BdokNeedUpdate()
-        ' Any failure leaves htmlContent empty, so the button text falls back to the current
+        ' Any failure leaves siteVersion empty, so the button text falls back to the current
         ' version and the button stays disabled.
         On Error Resume Next
-        Dim myObject As System.IO.StreamReader
-        Dim htmlContent As String
+        Dim myReader As System.IO.StreamReader
+        Dim siteVersion As String
 
         Dim myRequest As Net.HttpWebRequest = Net.HttpWebRequest.Create(Configuration.ConfigurationManager.AppSettings("UpdateUrl"))
         Dim myResponse As System.Net.HttpWebResponse = CType(myRequest.GetResponse, System.Net.HttpWebResponse)
-        myObject = New System.IO.StreamReader(myResponse.GetResponseStream)
-        htmlContent = myObject.ReadToEnd()
-        myObject.Close()
+        myReader = New System.IO.StreamReader(myResponse.GetResponseStream)
+        siteVersion = myReader.ReadToEnd()
+        myReader.Close()
         myResponse.Close()
 
         lblCurrentVersion.Text = Application.ProductVersion
-        btnShidrug.Text = htmlContent
+        btnShidrug.Text = siteVersion
         If btnShidrug.Text = "" Then btnShidrug.Text = lblCurrentVersion.Text
 
         ' The file text must equal ProductVersion exactly, whitespace included.
